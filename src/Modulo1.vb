@@ -90,22 +90,20 @@ Module Modulo1
 #End Region
 
     ''' <summary>
-    ''' ANSI ShellExecute. ShellExec passes 0 as owner window and empty parameters and directory,
-    ''' and discards the return value.
+    ''' Opens lpFile with the system's handler for its type. ShellExec passes 0 as owner window and
+    ''' empty parameters and directory, and discards the return value.
     ''' </summary>
-    Private Declare Function ShellExecute Lib "shell32.dll" Alias _
-       "ShellExecuteA" (ByVal hwnd As Integer, _
-                                    ByVal lpOperation As String, _
-                                            ByVal lpFile As String, _
-                                                    ByVal lpParameters As String, _
-                                                            ByVal lpDirectory As String, _
-                                                                    ByVal nShowCmd As Integer) _
-                                                                    As Integer
+    Private Function ShellExecute(ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
+        Process.Start(lpFile)
+        Return 0
+    End Function
 
     ''' <summary>
     ''' Milliseconds since system start; this module only uses differences between two readings.
     ''' </summary>
-    Public Declare Function GetTickCount Lib "kernel32.dll" () As Integer
+    Public Function GetTickCount() As Integer
+        Return Environment.TickCount
+    End Function
 
     Public Declare Function GetWindowsDirectory Lib "kernel32" Alias "GetWindowsDirectoryA" (ByVal lpBuffer As String, ByVal nSize As Long) As Long
 
