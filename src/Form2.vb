@@ -862,18 +862,15 @@ Friend Class Form2
 		End If
 		' gestione datalogger acquisizione dei dati
 		If Option1.Checked Then
-			If TempoAcqui >= 0 Then ' = 0 solo digitali maggiore di zero registrazione su file
-				' Example: TimeTest 60000 with 15000 ms elapsed gives 75 per cent left. A TimeTest
-				' of 0 takes the stop branch for any non-negative TimeEx, so the division never
-				' sees zero.
-				TimeEx = CInt(GetTickCount - TimeSave)
-				If TimeEx >= TimeTest Then ' Tempo Minuti in millisecondi
-					OnStop()
-				Else
-					Perc = CInt(100 - TimeEx / TimeTest * 100)
-					EndTime.Text = Perc
-				End If
-				
+			' Example: TimeTest 60000 with 15000 ms elapsed gives 75 per cent left. A TimeTest
+			' of 0 takes the stop branch for any non-negative TimeEx, so the division never
+			' sees zero.
+			TimeEx = CInt(GetTickCount - TimeSave)
+			If TimeEx >= TimeTest Then ' Tempo Minuti in millisecondi
+				OnStop()
+			Else
+				Perc = CInt(100 - TimeEx / TimeTest * 100)
+				EndTime.Text = Perc
 			End If
 		End If
 	End Sub

@@ -221,7 +221,7 @@ Module Modulo1
     ''' pressure layout and do not match the text shown for force instruments.
     ''' </summary>
     Sub UnitaMisura()
-        If Form2.cbo_ComStrum.Text = "BTR" Then
+        If Form2.cbo_ComStrum.Text = "BTR2" Then
             KeyMeasure_disabled()
             Form2.ComboBox1.Enabled = True
         ElseIf Form2.cbo_ComStrum.Text = "DFI" Or Form2.cbo_ComStrum.Text = "DFIF" Or _
@@ -301,7 +301,7 @@ Module Modulo1
         Form2.ComboBox1.Enabled = False
     End Sub
     ''' <summary>
-    ''' ComboBox1 stays disabled here; only the BTR branch enables it.
+    ''' ComboBox1 stays disabled here; only the BTR2 branch enables it.
     ''' </summary>
     Private Sub KeyMeasure_enabled()
         Form2.Com_mbar.Enabled = True
