@@ -90,11 +90,11 @@ Module Modulo1
 #End Region
 
     ''' <summary>
-    ''' Opens lpFile with the system's handler for its type. ShellExec passes 0 as owner window and
+    ''' Opens lpFile with the system's handler, xdg-open. ShellExec passes 0 as owner window and
     ''' empty parameters and directory, and discards the return value.
     ''' </summary>
     Private Function ShellExecute(ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
-        Process.Start(lpFile)
+        Process.Start("xdg-open", """" & lpFile.Replace("\", IO.Path.DirectorySeparatorChar) & """")
         Return 0
     End Function
 

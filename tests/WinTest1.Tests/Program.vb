@@ -9,10 +9,11 @@ Imports System.Threading
 ''' </summary>
 Module Program
     Private Pump As Control
-    Private DefaultSetup As String
 
+    ''' <summary>Form2's default instance on the window's thread; My.Forms keeps one for each thread.</summary>
     ReadOnly Property Form As WinTest1.Form2
         Get
+            If Pump IsNot Nothing AndAlso Pump.InvokeRequired Then Return OnUi(Function() WinTest1.My.MyProject.Forms.Form2)
             Return WinTest1.My.MyProject.Forms.Form2
         End Get
     End Property
@@ -67,9 +68,8 @@ Module Program
     Sub StartProgram(Optional setupLines As String() = Nothing)
         OnUi(Sub() WinTest1.My.MyProject.Forms.Form2 = Nothing)
         Dim setupFile As String = Path.Combine(AppFolder, "setup.dat")
-        If DefaultSetup Is Nothing Then DefaultSetup = File.ReadAllText(setupFile)
         If setupLines Is Nothing Then
-            File.WriteAllText(setupFile, DefaultSetup)
+            File.Copy(Path.Combine(AppFolder, "setup.default"), setupFile, True)
         Else
             File.WriteAllLines(setupFile, setupLines)
         End If
@@ -94,7 +94,7 @@ Module Program
         Dim fields As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
         Dim box = CType(GetType(FileDialog).GetField("fileNameComboBox", fields).GetValue(dialog), ComboBox)
         Dim accept = CType(GetType(FileDialog).GetField("openSaveButton", fields).GetValue(dialog), Button)
-        WhenShown(Function() box.FindForm() IsNot Nothing AndAlso box.FindForm().Visible,
+        WhenShown(Function() box.Visible AndAlso box.IsHandleCreated,
                   Sub()
                       box.Text = answer
                       accept.PerformClick()
@@ -130,4 +130,38 @@ Module Program
     Function ReadData(name As String) As String()
         Return File.ReadAllLines(Path.Combine(DataFolder, name))
     End Function
+
+    ''' <summary>Raises a control's Leave event, as moving the focus away does.</summary>
+    Sub Leave(box As Control)
+        GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
+    End Sub
+
+    Function Pixels(picture As Bitmap) As HashSet(Of Integer)
+        Dim found As New HashSet(Of Integer)
+        For x As Integer = 0 To picture.Width - 1
+            For y As Integer = 0 To picture.Height - 1
+                found.Add(picture.GetPixel(x, y).ToArgb())
+            Next
+        Next
+        Return found
+    End Function
+
+    ''' <summary>The colours of the graph as drawn now.</summary>
+    Function GraphColors() As HashSet(Of Integer)
+        Dim picture As String = Path.GetTempFileName()
+        OnUi(Sub() Form.AxNTGraph1.SaveAs(picture))
+        Using drawn As New Bitmap(picture)
+            Return Pixels(drawn)
+        End Using
+    End Function
+
+    ''' <summary>Picks the folder in the next folder dialog shown and presses its OK button.</summary>
+    Sub AnswerFolderDialog(dialog As FolderBrowserDialog, folder As String)
+        Dim accept = CType(GetType(FolderBrowserDialog).GetField("okButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Button)
+        WhenShown(Function() accept.Visible AndAlso accept.IsHandleCreated,
+                  Sub()
+                      dialog.SelectedPath = folder
+                      accept.PerformClick()
+                  End Sub)
+    End Sub
 End Module
