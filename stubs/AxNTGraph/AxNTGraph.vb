@@ -196,21 +196,30 @@ Namespace AxNTGRAPHLib
 
         ''' <summary>Writes the drawn graph as a .bmp file.</summary>
         Public Sub SaveAs(file As String)
-            Using picture As New Bitmap(Math.Max(Width, 1), Math.Max(Height, 1))
-                Using g As Graphics = Graphics.FromImage(picture)
-                    Draw(g, New Rectangle(0, 0, picture.Width, picture.Height))
-                End Using
-                picture.Save(file, Imaging.ImageFormat.Bmp)
+            Using drawn As Bitmap = Picture()
+                drawn.Save(file, Imaging.ImageFormat.Bmp)
             End Using
         End Sub
 
-        ''' <summary>Prints the graph on the default printer.</summary>
+        ''' <summary>Prints the drawn graph on the default printer, scaled to the page's margins.</summary>
         Public Sub PrintGraph()
-            Using document As New PrintDocument
-                AddHandler document.PrintPage, Sub(sender As Object, e As PrintPageEventArgs) Draw(e.Graphics, e.MarginBounds)
+            Using document As New PrintDocument, drawn As Bitmap = Picture()
+                AddHandler document.PrintPage,
+                    Sub(sender As Object, e As PrintPageEventArgs)
+                        Dim scale As Single = CSng(Math.Min(e.MarginBounds.Width / drawn.Width, e.MarginBounds.Height / drawn.Height))
+                        e.Graphics.DrawImage(drawn, e.MarginBounds.Left, e.MarginBounds.Top, drawn.Width * scale, drawn.Height * scale)
+                    End Sub
                 document.Print()
             End Using
         End Sub
+
+        Private Function Picture() As Bitmap
+            Dim drawn As New Bitmap(Math.Max(Width, 1), Math.Max(Height, 1))
+            Using g As Graphics = Graphics.FromImage(drawn)
+                Draw(g, New Rectangle(0, 0, drawn.Width, drawn.Height))
+            End Using
+            Return drawn
+        End Function
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)

@@ -264,4 +264,14 @@ Public Class JobTests
         Assert.True(File.Exists(Path.Combine(chosen, "moved.txt")))
     End Sub
 
+    <Fact>
+    Sub J15_PrintGraphPrintsOnTheDefaultPrinter()
+        Dim printed As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim before As Integer = If(Directory.Exists(printed), Directory.GetFiles(printed).Length, 0)
+        StartProgram()
+        LogTwoPoints("printed")
+        OnUi(Sub() Form.Button5.PerformClick())
+        Assert.True(SpinWait.SpinUntil(Function() Directory.Exists(printed) AndAlso Directory.GetFiles(printed).Length > before, 20000))
+    End Sub
+
 End Class
