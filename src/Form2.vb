@@ -976,6 +976,7 @@ Friend Class Form2
 					BufferRx = ""
 				End If
 				um_rx = Mid(BufferRx, StartStr + 7, 2)
+				Unit(um_rx)
 				' IMPOSTA AUTOMATISMI
 				
 				If ModoAuto And StartTest Then
@@ -1001,7 +1002,6 @@ Friend Class Form2
 				End If
 				
 				BufferRx = ""
-				Unit(um_rx)
 				NumeroRisposte += 1
 				Tentativi = 0
 			End If
@@ -1013,6 +1013,7 @@ Friend Class Form2
 				' strumenti che fanno rispondere in caratteri con valore tra il Segno e la lettera P
 				MessaggioDaVisualizzare = Mid(BufferRx, StartStr, 7)
 				um_rx = Mid(BufferRx, StartStr + 8, 1)
+				Unit(um_rx)
 				If ModoAuto And StartTest Then
 					' In modo automatico imposta l'unita di misura e fa partire il test
 					If um_rx = MyUnit Then
@@ -1034,7 +1035,6 @@ Friend Class Form2
 						fl_postTx = True
 					End If
 				End If
-				Unit(um_rx)
 				
 				NumeroRisposte += 1
 				Tentativi = 0

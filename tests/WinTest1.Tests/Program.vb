@@ -164,4 +164,35 @@ Module Program
                       accept.PerformClick()
                   End Sub)
     End Sub
+
+    ''' <summary>
+    ''' Starts the program with the given instrument on COM9, the program's end of the test
+    ''' command's pseudo-terminal pair, and opens the instrument's end, INSTRUMENT9.
+    ''' </summary>
+    Function StartWithInstrument(instrument As Integer) As IO.Ports.SerialPort
+        Environment.CurrentDirectory = AppFolder
+        Dim setup As String() = File.ReadAllLines(Path.Combine(AppFolder, "setup.default"))
+        setup(0) = instrument.ToString()
+        setup(2) = "8"
+        StartProgram(setup)
+        Return OpenInstrument()
+    End Function
+
+    Function OpenInstrument() As IO.Ports.SerialPort
+        Dim port As New IO.Ports.SerialPort("INSTRUMENT9")
+        port.Open()
+        port.DiscardInBuffer()
+        Return port
+    End Function
+
+    ''' <summary>Reads what the program sends until the expected text has come.</summary>
+    Function Receive(port As IO.Ports.SerialPort, expected As String, Optional milliseconds As Integer = 3000) As Boolean
+        Dim received As String = ""
+        Dim deadline As Date = Now.AddMilliseconds(milliseconds)
+        Do Until received.Contains(expected) OrElse Now > deadline
+            If port.BytesToRead > 0 Then received &= port.ReadExisting()
+            Thread.Sleep(10)
+        Loop
+        Return received.Contains(expected)
+    End Function
 End Module
