@@ -274,4 +274,19 @@ Public Class JobTests
         Assert.True(SpinWait.SpinUntil(Function() Directory.Exists(printed) AndAlso Directory.GetFiles(printed).Length > before, 20000))
     End Sub
 
+    <Fact>
+    Sub J13_ExportExcelWritesTheLastCurveAsXls()
+        StartProgram()
+        LogTwoPoints("curve")
+        OnUi(Sub() Form.Button3.PerformClick())
+        OnUi(Sub() Form.Button3.PerformClick())
+        Using saved As New FileStream(Path.Combine(DataFolder, "curve.xls"), FileMode.Open)
+            Dim sheet = New NPOI.HSSF.UserModel.HSSFWorkbook(saved).GetSheetAt(0)
+            Assert.Equal(2, sheet.PhysicalNumberOfRows)
+            Assert.Equal(12.5, sheet.GetRow(0).GetCell(0).NumericCellValue)
+            Assert.Equal(-3.25, sheet.GetRow(1).GetCell(0).NumericCellValue)
+            Assert.InRange(sheet.GetRow(1).GetCell(1).NumericCellValue, 0, 1)
+        End Using
+    End Sub
+
 End Class
