@@ -69,14 +69,7 @@ Public Class JobTests
     <Fact>
     Sub J10_SavePointAppendsTheValueShown()
         StartProgram()
-        OnUi(Sub()
-                 Form.Txt_NomeFile.Text = "points"
-                 Form.Option1.Checked = True
-                 Form.txt_valore.Text = "+12.50"
-                 Form.Button50.PerformClick()
-                 Form.txt_valore.Text = "-3.25"
-                 Form.Button50.PerformClick()
-             End Sub)
+        LogTwoPoints("points")
         Dim rows As String() = ReadData("points.txt").Skip(4).ToArray()
         Assert.Equal(2, rows.Length)
         Assert.Matches("^ 0;12\.500;0\.\d{3}$", rows(0))
