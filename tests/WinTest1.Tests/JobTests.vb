@@ -40,6 +40,7 @@ Public Class JobTests
                  Assert.False(Form.Com_psi.Enabled)
                  Form.cbo_ComStrum.Text = "BTR2"
                  Assert.True(Form.ComboBox1.Visible)
+                 Assert.True(Form.ComboBox1.Enabled)
                  Assert.False(Form.Com_psi.Visible)
              End Sub)
     End Sub
