@@ -194,10 +194,11 @@ Namespace AxNTGRAPHLib
             End Set
         End Property
 
-        ''' <summary>Writes the drawn graph as a .bmp file.</summary>
+        ''' <summary>Writes the drawn graph as a .bmp file, through a managed stream so that the name
+        ''' reaches the file as the program's other file writes do.</summary>
         Public Sub SaveAs(file As String)
-            Using drawn As Bitmap = Picture()
-                drawn.Save(file, Imaging.ImageFormat.Bmp)
+            Using drawn As Bitmap = Picture(), stream As New IO.FileStream(file, IO.FileMode.Create)
+                drawn.Save(stream, Imaging.ImageFormat.Bmp)
             End Using
         End Sub
 
