@@ -723,6 +723,8 @@ Friend Class Form2
 							MsComm1.Write(carattere)
 							inviodati = 1
 							Do While (inviodati > 0)
+								' 0 ends the wait if BytesToWrite fails and Resume Next skips it.
+								inviodati = 0
 								inviodati = MsComm1.BytesToWrite()
 							Loop 
 						Next 
@@ -743,6 +745,7 @@ Friend Class Form2
 							MsComm1.Write(carattere)
 							inviodati = 1
 							Do While (inviodati > 0)
+								inviodati = 0
 								inviodati = MsComm1.BytesToWrite()
 							Loop 
 						Next 
@@ -842,6 +845,7 @@ Friend Class Form2
 										MsComm1.Write(vbCr)
 										inviodati = 1
 										Do While (inviodati > 0)
+											inviodati = 0
 											inviodati = MsComm1.BytesToWrite()
 										Loop 
 										TimTxTimeout = GetTickCount()

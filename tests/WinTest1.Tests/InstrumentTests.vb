@@ -19,6 +19,17 @@ Public Class InstrumentTests
             instrument.Write("+012.34 3   " & vbCr)
             Assert.True(WaitFor(Function() Shown() = "+012.34 MPa"), Shown())
         End Using
+        ' The adapter on COM7 is unplugged while p000 goes out: the window goes on answering.
+        Dim adapter As Process = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=COM7 pty,raw,echo=0") With {.WorkingDirectory = AppFolder, .UseShellExecute = False})
+        Assert.True(SpinWait.SpinUntil(Function() File.Exists(Path.Combine(AppFolder, "COM7")), 5000))
+        Dim window As Form2 = Form
+        OnUi(Sub()
+                 window.Cbo_COM.SelectedIndex = 6
+                 Assert.True(window.MsComm1.IsOpen)
+             End Sub)
+        adapter.Kill()
+        Thread.Sleep(1000)
+        Assert.True(window.BeginInvoke(New MethodInvoker(Sub() Return)).AsyncWaitHandle.WaitOne(5000))
     End Sub
 
     <Fact>
