@@ -14,8 +14,8 @@ Friend Class Form2
 	Dim Versione As Double ' versione software
 	Dim MyUnit As Integer ' unita' di misura richiesta in automatico nella command line
 	''' <summary>
-	''' True from start-up with a full command line until the first reply in the requested unit
-	''' starts the log.
+	''' True from start-up in automatic mode until a run starts, at the first reply in the
+	''' requested unit or by hand.
 	''' </summary>
 	Dim StartTest As Boolean ' inizializzazione procedura automatica
 	
@@ -62,10 +62,9 @@ Friend Class Form2
 			If (parms.Length >= 27) Then
 				If parms(25) <> "/FSY" Then AutoMode = False
 			End If
-			' StartTest is set whenever there are at least 19 arguments, even if a switch did not
-			' match. While it is True, checking Option2 does not stop the log.
+			' While StartTest is True, checking Option2 does not stop the log.
 			ModoAuto = AutoMode
-			StartTest = True
+			StartTest = AutoMode
 		End If
 		' variabili globali
 		ManometroRF = "JET"
@@ -442,6 +441,7 @@ Friend Class Form2
 		
 		' Disabilita Radio Stop
 		Option2.Checked = False
+		StartTest = False
 		' azzera variabili per DataLogging
 		AzzeraDL()
 		' inizializzazione tempo di acquisizione

@@ -127,6 +127,15 @@ Public Class InstrumentTests
         Assert.Equal("N°;Value (MPa);Time (s);", rows(3))
         Assert.InRange(rows.Length, 5, 8)
         Assert.All(rows.Skip(4), Sub(row) Assert.Contains(";12.340;", row))
+        ' A run started by hand while an automatic start is pending, as a full command line
+        ' leaves it, ends at Stop.
+        StartProgram()
+        OnUi(Sub()
+                 GetType(Form2).GetField("StartTest", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Form, True)
+                 Form.Option1.Checked = True
+                 Form.Option2.Checked = True
+                 Assert.True(Form.Cbo_TimeAcqui.Enabled)
+             End Sub)
     End Sub
 
 End Class
