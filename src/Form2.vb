@@ -1341,7 +1341,8 @@ L0:
 		
 		' Excel opens Grafico.dat as semicolon-separated text and saves it under the new name.
 		' With alerts off, an existing file is overwritten without asking. All open workbooks are
-		' then closed without saving before Excel quits.
+		' then closed without saving before Excel quits, also when a step fails.
+		On Error Resume Next
 		desc = CreateObject("Excel.Application")
 		If Err.Number = 0 Then
 			desc.Workbooks.OpenText(FileName:=nomeFileIn, DataType:=1, Semicolon:=True)

@@ -281,6 +281,12 @@ Public Class JobTests
             Assert.Equal(-3.25, sheet.GetRow(1).GetCell(0).NumericCellValue)
             Assert.InRange(sheet.GetRow(1).GetCell(1).NumericCellValue, 0, 1)
         End Using
+        ' A save that fails, here onto a folder of that name, leaves the program going.
+        Directory.CreateDirectory(Path.Combine(DataFolder, "taken.xls"))
+        OnUi(Sub()
+                 Form.Txt_NomeFile.Text = "taken"
+                 Form.Button3.PerformClick()
+             End Sub)
     End Sub
 
 End Class
