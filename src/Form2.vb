@@ -895,9 +895,9 @@ Friend Class Form2
 		Dim a_s As String
 		If Strumento = "BTR" Or Strumento = "DTR" Or Strumento = "DFIF" Or Strumento = "DTRB" Or Strumento = "BTRB" Then
 			For i = 0 To Valore - 1
-				' The &HFF marker needs at least six more bytes in this read, and only the first
+				' The &HFF marker needs its five data bytes in this read, and only the first
 				' such packet is used.
-				If (MyBuffInt(i) = &HFF) And (i + 6 < Valore) Then
+				If (MyBuffInt(i) = &HFF) And (i + 5 < Valore) Then
 					
 					' segno del valore
 					segnoC = (MyBuffInt(i + 1) And &H8)
@@ -925,7 +925,7 @@ Friend Class Form2
 							Numero = Numero * 8.85075
 						End If
 					End If
-					MessaggioDaVisualizzare = Format("{0:D}", Numero)
+					MessaggioDaVisualizzare = String.Format("{0:D}", Numero)
 					For index = 1 To 5
 						' Pads with leading zeros to at least five characters.
 						If Len(MessaggioDaVisualizzare) < 5 Then

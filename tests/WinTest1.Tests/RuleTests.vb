@@ -85,7 +85,7 @@ Public Class RuleTests
         Assert.Equal("+00100 Nm", Torque("DTRB", 0, &HFF, 0, 0, 0, 6, 4, 0))
         Assert.Equal("+00074 lbf", Torque("BTR", 1, &HFF, 0, 0, 0, 6, 4, 0))
         Assert.Equal("+00885 lbf", Torque("BTR", 2, &HFF, 0, 0, 0, 6, 4, 0))
-        Assert.Equal(" lbf", Torque("BTR", 2, &HFF, 0, 0, 0, 6, 4))
+        Assert.Equal(" lbf", Torque("BTR", 2, &HFF, 0, 0, 0, 6))
         Assert.Equal("+00100   ", Torque("DFIF", 2, &HFF, 0, 0, 0, 6, 4, 0))
     End Sub
 
