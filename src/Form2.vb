@@ -305,7 +305,7 @@ Friend Class Form2
 				Tline3 = VB.Space(20) & "Telefono n°: (+39) 000 0000003       Fax n°: Fax (+39) 000 0000004"
 			Else
 				Lingua = 2
-				Tline1 = VB.Space(59) & "Release 6.5"
+				Tline1 = VB.Space(59) & "Release " & Versione.ToString("0.0")
 				Tline3 = VB.Space(23) & "Phone n°: +39) 000 0000003      Fax n°: Fax (+39) 000 0000004"
 			End If
 			
