@@ -57,9 +57,9 @@ Module Modulo1
     Public InitPhase As Single
     Public StatoComm As Short
     Public TorqueUnit As Short
-    Public TimTxTimeout As Integer
+    Public TimTxTimeout As Long
     Public UnitBTRPlus As Integer
-    Public LastAcqTime As Integer ' ultimo tempo di acquisizione 
+    Public LastAcqTime As Long ' ultimo tempo di acquisizione 
     Public Tentativi As Integer
     ''' <summary>
     ''' Field separator for the data files. ReadSetup loads it, and SalvaSetup turns an empty one
@@ -99,10 +99,11 @@ Module Modulo1
     End Function
 
     ''' <summary>
-    ''' Milliseconds since system start; this module only uses differences between two readings.
+    ''' Milliseconds since system start, in a Long that does not wrap; this module only uses
+    ''' differences between two readings.
     ''' </summary>
-    Public Function GetTickCount() As Integer
-        Return Environment.TickCount
+    Public Function GetTickCount() As Long
+        Return Stopwatch.GetTimestamp() \ (Stopwatch.Frequency \ 1000)
     End Function
 
     Public Declare Function GetWindowsDirectory Lib "kernel32" Alias "GetWindowsDirectoryA" (ByVal lpBuffer As String, ByVal nSize As Long) As Long
