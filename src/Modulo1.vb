@@ -390,8 +390,8 @@ Module Modulo1
         If pacchetti = 0 Then
             Exit Sub
         Else
-            ' Dummy is never assigned, so it is 0, and the time check in CheckFS cannot widen FSX
-            ' here unless FSX is negative.
+            ' Dummy is the time plotted, so CheckFS widens FSX as the run goes on.
+            Dummy = (GetTickCount - TimeSave) / 1000
             CheckFS(Dummy, ValoriAcq(pacchetti - 1))
             Form2.AxNTGraph1.PlotXY((GetTickCount - TimeSave) / 1000, ValoriAcq(pacchetti - 1), 1)
         End If
