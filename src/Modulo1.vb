@@ -722,10 +722,9 @@ open_fail:
         PrintLine(nfile, FolderData)
         PrintLine(nfile, TorqueUnit)
         'da qui in poi nuove linee non devo influire sulle precedenti
-        PrintLine(nfile, Tabulatore)
-        ' An empty separator is still written to the file as empty; only the value in memory
-        ' becomes ";".
+        ' An empty separator is written, and kept in memory, as ";".
         If Tabulatore = "" Then Tabulatore = ";"
+        PrintLine(nfile, Tabulatore)
 
 
         ' Chiudere il file
