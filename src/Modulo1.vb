@@ -495,16 +495,17 @@ Module Modulo1
         ' cancellare l´eventuale file csv che fa un crash dure il rename
         ' controllare che il file csv non esista (i txt li cancello tutti)
 
-        On Error GoTo rinomina
-        ' Any error from here on jumps straight to the rename. This includes DeleteFile throwing
-        ' when no earlier .csv exists, which is the normal case on a first export.
         myfilecsv = FolderData & "\" & Form2.Txt_NomeFile.Text & ".csv"
         myfiletxt = FolderData & "\" & Form2.Txt_NomeFile.Text & ".txt"
         myfiletmp = FolderData & "\" & Form2.Txt_NomeFile.Text & ".tmp"
 
         ' The .txt is copied to .tmp with every decimal mark set to the current culture's
-        ' separator. The .tmp then takes the place of the .csv.
+        ' separator. The .tmp then takes the place of the .csv. An error here renames nothing.
+        On Error GoTo fine
         Call CreaGraficoDat(myfiletxt, myfiletmp)
+        On Error GoTo rinomina
+        ' DeleteFile throws when no earlier .csv exists, which is the normal case on a first
+        ' export, and the error jumps straight to the rename.
         FileIO.FileSystem.DeleteFile(myfilecsv)
 rinomina:
         myfilecsv = Form2.Txt_NomeFile.Text & ".csv"
@@ -512,6 +513,7 @@ rinomina:
         ' to the bare name above; the renamed file stays in FolderData.
         FileIO.FileSystem.RenameFile(myfiletmp, myfilecsv)
 
+fine:
         ' In automatic mode the export is the last step. The form is closed and End stops the
         ' whole process, so nothing after this call runs.
         If ModoAuto Then
@@ -1412,9 +1414,10 @@ open_fail:
 
         Dim strMyString As String
         Dim un_decimal As System.Globalization.NumberFormatInfo
-        Dim fw As System.IO.StreamWriter = New System.IO.StreamWriter(fName)
+        ' The reader is opened first, so a missing str1 leaves no fName open.
         Dim objReader As System.IO.StreamReader =
             New System.IO.StreamReader(str1)
+        Dim fw As System.IO.StreamWriter = New System.IO.StreamWriter(fName)
 
         Do While objReader.Peek() >= 0
             ' Legge una linea dal file
