@@ -393,7 +393,7 @@ Module Modulo1
             ' Dummy is the time plotted, so CheckFS widens FSX as the run goes on.
             Dummy = (GetTickCount - TimeSave) / 1000
             CheckFS(Dummy, ValoriAcq(pacchetti - 1))
-            Form2.AxNTGraph1.PlotXY((GetTickCount - TimeSave) / 1000, ValoriAcq(pacchetti - 1), 1)
+            Form2.AxNTGraph1.PlotXY(Dummy, ValoriAcq(pacchetti - 1), 1)
         End If
 
     End Sub
