@@ -20,6 +20,7 @@ Public Class InstrumentTests
             Assert.True(WaitFor(Function() Shown() = "+012.34 MPa"), Shown())
         End Using
         ' The adapter on COM7 is unplugged while p000 goes out: the window goes on answering.
+        File.Delete(Path.Combine(AppFolder, "COM7"))
         Dim adapter As Process = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=COM7 pty,raw,echo=0") With {.WorkingDirectory = AppFolder, .UseShellExecute = False})
         Assert.True(SpinWait.SpinUntil(Function() File.Exists(Path.Combine(AppFolder, "COM7")), 5000))
         Dim window As Form2 = Form
