@@ -323,12 +323,9 @@ Friend Class Form2
 
 	Private Sub cmd_Help2_Click()
 		
-		Dim messaggio As String
 		Dim ausilio As Integer
 		Dim Percorso_H As String
 		Dim Percorso_H1 As String
-		Dim Non_pronto As String
-		Dim Titolo As String
 		
 		If Lingua = 1 Then
 			Percorso_H = My.Application.Info.DirectoryPath & "\Manual_ita.pdf"
@@ -501,7 +498,7 @@ Friend Class Form2
 		Dim i, Start As Integer
 		Dim Residui As Integer
 		Dim segnoC, um1 As Integer
-		Dim c, d, u, deca, cent, mille As Long
+		Dim c, d, u, cent, mille As Long
 		Dim fine_ricezione As Boolean
 		Dim MyValue As Double
 		
@@ -1147,24 +1144,17 @@ L0:
 	
 	Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 		Dim fileReader As String
-		Dim RigaLetta As String
 		Dim Campi() As String = {}
 		Dim CampoLetto As String
 		Dim file() As String
 		Dim contatore As Long
-		Dim pos As Integer
 		Dim ColoreICI As Integer
 		Dim ViewX As Double
-		Dim Lunghezza, pointPos, lenght As Integer
+		Dim pointPos, lenght As Integer
 		Dim label As String
-		Dim CampoIndex As Integer
-		Dim Testo1 As String
 		Dim val1 As Double
-		Dim c1, util As Integer
-		Dim d1 As Long
 		Dim CampoCorrente As Integer
 		Dim RigaLetta1 As Double
-		Dim Campi1() As String = {}
 		OpenFileDialog1.InitialDirectory = FolderData
 		If Lingua = 2 Then
 			OpenFileDialog1.Filter = "Curve Files   (*.txt)|*.txt||"
@@ -1195,7 +1185,6 @@ L0:
 					
 					contatore = 0
 					AxNTGraph1.AddElement()
-					util = NumGraf \ 10
 					ColoreICI = NumGraf Mod 10
 					AxNTGraph1.ElementLineColor = Colori(ColoreICI)
 					AxNTGraph1.ElementWidth = 2

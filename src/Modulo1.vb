@@ -400,10 +400,10 @@ Module Modulo1
 
     Sub ForzaSalva()
 
-        Dim time1, sos, Valoreacq As Double
+        Dim time1, Valoreacq As Double
         Dim Contatore2 As Short
         Dim mystr, tempomis, StringaResult As String
-        Dim TempoStr, LeggiTempoStr As String
+        Dim LeggiTempoStr As String
 
 #Region "Calcolare tempo di acquisizione"
 
@@ -545,10 +545,8 @@ fine:
 
             Dim TotalTime As Double
             Dim i As Integer
-            Dim time1, sos As Double
-            Dim Contatore2 As Short
             Dim write_stra, acq_num_stra, time_stra As String
-            Dim write1_stra, time1_stra As String
+            Dim write1_stra As String
 
             ' Seconds per sample, spreading the buffered samples evenly over the whole run. A
             ' 2,000 ms span with 400 packets gives 0.005 s per sample, so sample i sits at 0.005 *
@@ -800,7 +798,6 @@ open_fail:
     Sub InitFileProva()
 
         Dim mystr, fname As String
-        Dim nFileProva As Short
         '**********************************Inserimento ora e data di avvio 
         If Form2.Txt_NomeFile.Text = "" Then Exit Sub
         fname = Form2.Txt_NomeFile.Text & ".txt"
