@@ -270,7 +270,6 @@ Friend Class Form2
 	Private Sub Com_Info_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Com_Info.Click
 		' Info sul Software
 		Dim Titolo As String
-		Dim n As MsgBoxResult
 		Dim messaggio As String
 		Dim Tline1, Tline2, Tline3, Tline4 As String
 		
@@ -318,14 +317,12 @@ Friend Class Form2
 		
 		messaggio = Tline1 & Chr(13) & Tline2 & Chr(13) & Tline3 & Chr(13) & Tline4
 		
-		n = MsgBox(messaggio, MsgBoxStyle.OkOnly, Titolo)
+		MsgBox(messaggio, MsgBoxStyle.OkOnly, Titolo)
 	End Sub
 
 	Private Sub cmd_Help2_Click()
 		
-		Dim ausilio As Integer
 		Dim Percorso_H As String
-		Dim Percorso_H1 As String
 		
 		If Lingua = 1 Then
 			Percorso_H = My.Application.Info.DirectoryPath & "\Manual_ita.pdf"
@@ -335,9 +332,7 @@ Friend Class Form2
 			Percorso_H = My.Application.Info.DirectoryPath & "\Manual_spa.pdf"
 		End If
 		
-		Percorso_H1 = "OPEN"
-		ausilio = 3
-		ShellExec(Percorso_H, Percorso_H1, ausilio)
+		ShellExec(Percorso_H, "OPEN", 3)
 	End Sub
 
 	Private Sub cmdFine2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdFine2.Click

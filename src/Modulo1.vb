@@ -109,8 +109,7 @@ Module Modulo1
     Public Declare Function GetWindowsDirectory Lib "kernel32" Alias "GetWindowsDirectoryA" (ByVal lpBuffer As String, ByVal nSize As Long) As Long
 
     Public Sub ShellExec(ByRef strFile As String, ByRef strAction As String, ByRef showAction As Int32)
-        Dim iOk As Integer
-        iOk = ShellExecute(0, strAction, strFile, "", "", showAction)
+        ShellExecute(0, strAction, strFile, "", "", showAction)
     End Sub
     Sub Italiano()
         Lingua = 1
@@ -811,17 +810,12 @@ open_fail:
         mystr = Form2.Txt_NomeFile.Text
         PrintLine(nFile, mystr)
 
-        Dim ORAAVVIO As String
-        Dim DATAAVVIO As String
-        ORAAVVIO = OraInizio
-        DATAAVVIO = DataInizio
-
 
         ' Only Lingua 1 to 3 write the start-time line and the column headings; any other value
         ' leaves just the two title lines.
         If Lingua = 1 Then
 
-            mystr = "Ora e Data di Inizio: " & ORAAVVIO & Tabulatore & DATAAVVIO & Tabulatore
+            mystr = "Ora e Data di Inizio: " & OraInizio & Tabulatore & DataInizio & Tabulatore
             PrintLine(nFile, mystr)
 
             mystr = "N°" & Tabulatore & "Valore (" & Form2.Txt_UM1.Text & ")" & Tabulatore & "Tempo (s)" & Tabulatore
@@ -829,7 +823,7 @@ open_fail:
 
         ElseIf Lingua = 2 Then
 
-            mystr = "Starting Time and Date : " & Tabulatore & ORAAVVIO & Tabulatore & DATAAVVIO & Tabulatore
+            mystr = "Starting Time and Date : " & Tabulatore & OraInizio & Tabulatore & DataInizio & Tabulatore
             PrintLine(nFile, mystr)
 
             mystr = "N°" & Tabulatore & "Value (" & Form2.Txt_UM1.Text & ")" & Tabulatore & "Time (s)" & Tabulatore
@@ -837,7 +831,7 @@ open_fail:
 
         ElseIf Lingua = 3 Then
 
-            mystr = "Hora y fecha de inicio : " & Tabulatore & ORAAVVIO & Tabulatore & DATAAVVIO & Tabulatore
+            mystr = "Hora y fecha de inicio : " & Tabulatore & OraInizio & Tabulatore & DataInizio & Tabulatore
             PrintLine(nFile, mystr)
 
             mystr = "N°" & Tabulatore & "Valor (" & Form2.Txt_UM1.Text & ")" & Tabulatore & "Tiempo (s)" & Tabulatore
