@@ -1273,7 +1273,7 @@ L0:
 			TextBox1.Text = FormatValue(FSX, -1)
 		Else
 			FSX = Val(TextBox1.Text)
-			AxNTGraph1.SetRange((ORX), (FSX), (ORY), (FSY))
+			AxNTGraph1.SetRange(ORX, FSX, ORY, FSY)
 			DisplayMaxMin()
 		End If
 	End Sub
@@ -1283,7 +1283,7 @@ L0:
 			TextBox2.Text = FormatValue(ORY, -1)
 		Else
 			ORY = Val(TextBox2.Text)
-			AxNTGraph1.SetRange((ORX), (FSX), (ORY), (FSY))
+			AxNTGraph1.SetRange(ORX, FSX, ORY, FSY)
 			DisplayMaxMin()
 		End If
 	End Sub
@@ -1293,7 +1293,7 @@ L0:
 			TextBox3.Text = FormatValue(FSY, -1)
 		Else
 			FSY = Val(TextBox3.Text)
-			AxNTGraph1.SetRange((ORX), (FSX), (ORY), (FSY))
+			AxNTGraph1.SetRange(ORX, FSX, ORY, FSY)
 			DisplayMaxMin()
 		End If
 	End Sub
@@ -1348,7 +1348,7 @@ L0:
 			TextBox4.Text = FormatValue(ORX, -1)
 		Else
 			ORX = Val(TextBox4.Text)
-			AxNTGraph1.SetRange((ORX), (FSX), (ORY), (FSY))
+			AxNTGraph1.SetRange(ORX, FSX, ORY, FSY)
 			DisplayMaxMin()
 		End If
 	End Sub

@@ -575,10 +575,10 @@ fine:
                     End If
                 End If
 
-                Call CheckFS(TotalTime * CDbl(i), ValoriAcq(i))
+                Call CheckFS(TotalTime * i, ValoriAcq(i))
 
-                Form2.AxNTGraph1.PlotXY(TotalTime * CDbl(i), ValoriAcq(i), 1)
-                time_stra = FormatValue(TotalTime * CDbl(i), 3)
+                Form2.AxNTGraph1.PlotXY(TotalTime * i, ValoriAcq(i), 1)
+                time_stra = FormatValue(TotalTime * i, 3)
 
                 write1_stra = acq_num_stra & Tabulatore & write_stra & Tabulatore & time_stra
                 PrintLine(nFile, write1_stra)
