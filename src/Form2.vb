@@ -315,7 +315,7 @@ Friend Class Form2
 			Tline4 = ""
 		End If
 		
-		messaggio = Tline1 & Chr(13) & Tline2 & Chr(13) & Tline3 & Chr(13) & Tline4
+		messaggio = Tline1 & vbCr & Tline2 & vbCr & Tline3 & vbCr & Tline4
 		
 		MsgBox(messaggio, MsgBoxStyle.OkOnly, Titolo)
 	End Sub
@@ -797,7 +797,7 @@ Friend Class Form2
 									StartStr = InStr(1, BufferRx, "-", CompareMethod.Text)
 								End If
 								
-								EndStr = InStr(StartStr, BufferRx, Chr(13), CompareMethod.Text)
+								EndStr = InStr(StartStr, BufferRx, vbCr, CompareMethod.Text)
 								RicevutaRisposta()
 							Else
 								'cerca il Carattere iniziale e finale della risposta che forzatamente sono
@@ -805,7 +805,7 @@ Friend Class Form2
 								If StartStr = 0 Then
 									StartStr = InStr(1, BufferRx, "-", CompareMethod.Text)
 								End If
-								EndStr = InStr(StartStr, BufferRx, Chr(13), CompareMethod.Text)
+								EndStr = InStr(StartStr, BufferRx, vbCr, CompareMethod.Text)
 								
 								If (EndStr - StartStr > 15) And (Valore > 8) Then
 									' indica mancata risposta degli uni/dieci ecc
@@ -1329,10 +1329,10 @@ L0:
 		On Error Resume Next
 		desc = CreateObject("Excel.Application")
 		If Err.Number = 0 Then
-			desc.Workbooks.OpenText(FileName:=nomeFileIn, DataType:=1, Semicolon:=True)
+			desc.Workbooks.OpenText(FileName:=nomeFileIn, DataType:=xlDelimited, Semicolon:=True)
 			desc.Workbooks(1).Activate()
 			desc.DisplayAlerts = False
-			desc.ActiveWorkbook.SaveAs(FileName:=nomeFileOut, FileFormat:=-4143)
+			desc.ActiveWorkbook.SaveAs(FileName:=nomeFileOut, FileFormat:=xlNormal)
 			
 			' Chiudi tutti
 			For i = 1 To desc.Workbooks.Count
