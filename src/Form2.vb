@@ -493,7 +493,7 @@ Friend Class Form2
 		Dim i, Start As Integer
 		Dim Residui As Integer
 		Dim segnoC, um1 As Integer
-		Dim c, d, u, cent, mille As Long
+		Dim mille, diecimila, unita, cent, deca As Long
 		Dim fine_ricezione As Boolean
 		Dim MyValue As Double
 		
@@ -589,16 +589,16 @@ Friend Class Form2
 								' RxBufferInt(i + 0) contiene i bit del segno
 								segnoC = ((RxBufferInt(i + 0) And &H8))
 								' byte piu' significativo del valore
-								d = ((RxBufferInt(i + 1) And &HF))
-								c = ((RxBufferInt(i + 2) And &HF))
+								diecimila = ((RxBufferInt(i + 1) And &HF))
+								mille = ((RxBufferInt(i + 2) And &HF))
 								cent = ((RxBufferInt(i + 3) And &HF))
-								mille = ((RxBufferInt(i + 4) And &HF))
-								u = ((RxBufferInt(i + 5) And &HF))
+								deca = ((RxBufferInt(i + 4) And &HF))
+								unita = ((RxBufferInt(i + 5) And &HF))
 								' The low nibbles are decimal digits, with byte 1 the most
 								' significant. Example: F8 21 02 03 04 05 gives 12345. The sign
 								' bit in F8 makes it negative, and um1 = 32 divides by 100, giving
 								' -123.45.
-								MyValue = u + mille * 10 + cent * 100 + c * 1000 + d * 10000
+								MyValue = unita + deca * 10 + cent * 100 + mille * 1000 + diecimila * 10000
 
 								If segnoC <> 0 Then
 									MyValue = -MyValue
@@ -883,7 +883,7 @@ Friend Class Form2
 		Dim i As Integer
 		Dim segnoC As Short
 		Dim um As Short
-		Dim c, d, mille, deca, unita As Long
+		Dim diecimila, mille, cent, deca, unita As Long
 		Dim a_s As String
 		If Strumento = "BTR" Or Strumento = "DTR" Or Strumento = "DFIF" Or Strumento = "DTRB" Or Strumento = "BTRB" Then
 			For i = 0 To Valore - 1
@@ -896,17 +896,17 @@ Friend Class Form2
 					' unita di misura
 					um = (MyBuffInt(i + 1) And &H70)
 					' byte piu' significativo del valore
-					c = (MyBuffInt(i + 1) And &H7) * &H10000 ' centinaia di migliaia
-					d = (MyBuffInt(i + 2) And &HF) * &H1000 ' decine di migliaia
+					diecimila = (MyBuffInt(i + 1) And &H7) * &H10000 ' decine di migliaia
+					mille = (MyBuffInt(i + 2) And &HF) * &H1000 ' migliaia
 					' ultime due cifre del valore
-					mille = (MyBuffInt(i + 3) And &HF) * &H100 ' centinaia
+					cent = (MyBuffInt(i + 3) And &HF) * &H100 ' centinaia
 					deca = (MyBuffInt(i + 4) And &HF) * &H10 ' decine
 					' una cifra del valore
 					unita = (MyBuffInt(i + 5) And &HF)
 					
 					' Nibble weights are powers of 16. Low nibbles 0, 1, 2, 3, 4 in bytes i+1 to
 					' i+5 give &H1234 = 4660.
-					Numero = (c + d + mille + deca + unita)
+					Numero = (diecimila + mille + cent + deca + unita)
 					If Strumento <> "DFIF" Then
 						If TorqueUnit = 1 Then
 							' Numero is a Long, so the converted value is rounded to a whole
