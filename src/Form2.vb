@@ -1138,18 +1138,18 @@ L0:
 	End Sub
 	
 	Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-		Dim fileReader As String
+		Dim nomeFile As String
 		Dim Campi() As String = {}
 		Dim CampoLetto As String
-		Dim file() As String
+		Dim nomiFile() As String
 		Dim contatore As Long
-		Dim ColoreICI As Integer
+		Dim IndiceColore As Integer
 		Dim ViewX As Double
-		Dim pointPos, lenght As Integer
+		Dim posAperta, posChiusa As Integer
 		Dim label As String
-		Dim val1 As Double
+		Dim ViewY As Double
 		Dim CampoCorrente As Integer
-		Dim RigaLetta1 As Double
+		Dim RigaLetta As Double
 		OpenFileDialog1.InitialDirectory = FolderData
 		If Lingua = 2 Then
 			OpenFileDialog1.Filter = "Curve Files   (*.txt)|*.txt||"
@@ -1170,23 +1170,23 @@ L0:
 			InitGraph(False)
 			Button3.Enabled = True
 			Button6.Enabled = True
-			file = OpenFileDialog1.FileNames
-			For Each fileReader In file
+			nomiFile = OpenFileDialog1.FileNames
+			For Each nomeFile In nomiFile
 				' Each file is copied over prova.txt, so after a multiple load it holds the last
 				' file, and that is what Button3 exports.
-				FileIO.FileSystem.CopyFile(fileReader, My.Application.Info.DirectoryPath & "\prova.txt", True)
-				Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(fileReader)
+				FileIO.FileSystem.CopyFile(nomeFile, My.Application.Info.DirectoryPath & "\prova.txt", True)
+				Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(nomeFile)
 					NumGraf += 1
 					
 					contatore = 0
 					AxNTGraph1.AddElement()
-					ColoreICI = NumGraf Mod 10
-					AxNTGraph1.ElementLineColor = Colori(ColoreICI)
+					IndiceColore = NumGraf Mod 10
+					AxNTGraph1.ElementLineColor = Colori(IndiceColore)
 					AxNTGraph1.ElementWidth = 2
 					MyReader.TextFieldType = FileIO.FieldType.Delimited
 					MyReader.SetDelimiters(";")
 				
-					RigaLetta1 = 0
+					RigaLetta = 0
 					
 					' Row 4 carries the y-axis label. From row 5 on, field 1 is the y value and
 					' each later field is an x value plotted against it. Lines the parser rejects
@@ -1194,7 +1194,7 @@ L0:
 					Do Until MyReader.EndOfData
 						Try
 							Campi = MyReader.ReadFields()
-							RigaLetta1 += 1
+							RigaLetta += 1
 							CampoCorrente = 0
 							For Each CampoLetto In Campi
 								Select Case CampoCorrente
@@ -1204,36 +1204,36 @@ L0:
 										CampoCorrente = 1
 									Case 1
 										' Secondo Campo (asse y unità)
-										If RigaLetta1 = 4 Then
+										If RigaLetta = 4 Then
 											' IndexOf is zero-based but Mid is one-based, so for
 											' "Torque (Nm)" the label taken is " (Nm)".
-											pointPos = CampoLetto.IndexOf("(")
-											lenght = CampoLetto.IndexOf(")")
+											posAperta = CampoLetto.IndexOf("(")
+											posChiusa = CampoLetto.IndexOf(")")
 											' estrapola l'etichetta dell'asse y
-											label = Mid(CampoLetto, pointPos, lenght)
+											label = Mid(CampoLetto, posAperta, posChiusa)
 											AxNTGraph1.YLabel = label
 										End If
-										If RigaLetta1 > 4 Then
+										If RigaLetta > 4 Then
 											' Val accepts only a dot as decimal separator and
 											' stops at the first other character, so "1,5" gives
 											' 1.
-											val1 = Val(CampoLetto)
+											ViewY = Val(CampoLetto)
 										End If
 										CampoCorrente = 2
 									Case Else
 										' Campi successivi (valore)
-										If RigaLetta1 > 4 Then
+										If RigaLetta > 4 Then
 											' The first data row seeds the per-curve maximum and
 											' minimum of y.
 											If (contatore = 0) Then
-												MaxValues(NumGraf) = val1
-												MinValues(NumGraf) = val1
+												MaxValues(NumGraf) = ViewY
+												MinValues(NumGraf) = ViewY
 											Else
-												If (MaxValues(NumGraf) < val1) Then
-													MaxValues(NumGraf) = val1
+												If (MaxValues(NumGraf) < ViewY) Then
+													MaxValues(NumGraf) = ViewY
 												End If
-												If (MinValues(NumGraf) > val1) Then
-													MinValues(NumGraf) = val1
+												If (MinValues(NumGraf) > ViewY) Then
+													MinValues(NumGraf) = ViewY
 												End If
 											End If
 											' all'inizio del grafico memorizza il minimo e massimo per asse y per approssimare
@@ -1241,8 +1241,8 @@ L0:
 											contatore += 1
 											ViewX = Val(CampoLetto)
 											' aggiorna il massimo e minimo del grafico
-											CheckFS(ViewX, val1)
-											AxNTGraph1.PlotXY(ViewX, val1, NumGraf)
+											CheckFS(ViewX, ViewY)
+											AxNTGraph1.PlotXY(ViewX, ViewY, NumGraf)
 										End If
 								
 								End Select
@@ -1251,7 +1251,7 @@ L0:
 						End Try
 					Loop
 				End Using
-			Next fileReader
+			Next nomeFile
 			If NumGraf = 1 Then
 				' The name shown is the single file's name minus its last four characters,
 				' normally ".txt". With several files it is cleared, and Button3 then exports
@@ -1305,8 +1305,8 @@ L0:
 		
 		Dim nomeFileIn As String
 		Dim nomeFileOut As String
-		Dim Cont, i As Long
-		Dim desc As Object
+		Dim i As Long
+		Dim excelApp As Object
 		
 		' Export needs a file name, which also names the .xls written in FolderData.
 		If Txt_NomeFile.Text = "" Then
@@ -1327,19 +1327,19 @@ L0:
 		' With alerts off, an existing file is overwritten without asking. All open workbooks are
 		' then closed without saving before Excel quits, also when a step fails.
 		On Error Resume Next
-		desc = CreateObject("Excel.Application")
+		excelApp = CreateObject("Excel.Application")
 		If Err.Number = 0 Then
-			desc.Workbooks.OpenText(FileName:=nomeFileIn, DataType:=xlDelimited, Semicolon:=True)
-			desc.Workbooks(1).Activate()
-			desc.DisplayAlerts = False
-			desc.ActiveWorkbook.SaveAs(FileName:=nomeFileOut, FileFormat:=xlNormal)
+			excelApp.Workbooks.OpenText(FileName:=nomeFileIn, DataType:=xlDelimited, Semicolon:=True)
+			excelApp.Workbooks(1).Activate()
+			excelApp.DisplayAlerts = False
+			excelApp.ActiveWorkbook.SaveAs(FileName:=nomeFileOut, FileFormat:=xlNormal)
 			
 			' Chiudi tutti
-			For i = 1 To desc.Workbooks.Count
-				desc.Workbooks(i).Close(False)
+			For i = 1 To excelApp.Workbooks.Count
+				excelApp.Workbooks(i).Close(False)
 			Next 
-			desc.Application.Quit()
-			desc = Nothing
+			excelApp.Application.Quit()
+			excelApp = Nothing
 		End If
 	End Sub
 	
