@@ -884,7 +884,7 @@ Friend Class Form2
 		Dim segnoC As Short
 		Dim um As Short
 		Dim diecimila, mille, cent, deca, unita As Long
-		Dim a_s As String
+		Dim valoreLetto As String
 		If Strumento = "BTR" Or Strumento = "DTR" Or Strumento = "DFIF" Or Strumento = "DTRB" Or Strumento = "BTRB" Then
 			For i = 0 To Valore - 1
 				' The &HFF marker needs its five data bytes in this read, and only the first
@@ -966,9 +966,9 @@ Friend Class Form2
 			' strumenti che fanno rispondere in caratteri con valore tra P e segno
 			If (EndStr > StartStr + 8) Then
 				
-				a_s = Mid(BufferRx, StartStr, 7)
-				MessaggioDaVisualizzare = a_s
-				If Len(a_s) < 7 Then
+				valoreLetto = Mid(BufferRx, StartStr, 7)
+				MessaggioDaVisualizzare = valoreLetto
+				If Len(valoreLetto) < 7 Then
 					BufferRx = ""
 				End If
 				um_rx = Mid(BufferRx, StartStr + 7, 2)

@@ -379,7 +379,7 @@ Module Modulo1
 
     Sub SalvaInFileDFXFast()
 
-        Dim Dummy As Double
+        Dim time1 As Double
 
         ' Runs only while Option1 is checked and at least one packet is buffered. It plots the
         ' newest buffered value and writes nothing to file.
@@ -389,10 +389,10 @@ Module Modulo1
         If pacchetti = 0 Then
             Exit Sub
         Else
-            ' Dummy is the time plotted, so CheckFS widens FSX as the run goes on.
-            Dummy = (GetTickCount - TimeSave) / 1000
-            CheckFS(Dummy, ValoriAcq(pacchetti - 1))
-            Form2.AxNTGraph1.PlotXY(Dummy, ValoriAcq(pacchetti - 1), 1)
+            ' time1 is the time plotted, so CheckFS widens FSX as the run goes on.
+            time1 = (GetTickCount - TimeSave) / 1000
+            CheckFS(time1, ValoriAcq(pacchetti - 1))
+            Form2.AxNTGraph1.PlotXY(time1, ValoriAcq(pacchetti - 1), 1)
         End If
 
     End Sub
@@ -400,7 +400,7 @@ Module Modulo1
     Sub ForzaSalva()
 
         Dim time1, Valoreacq As Double
-        Dim Contatore2 As Short
+        Dim nFileSalva As Short
         Dim mystr, tempomis, StringaResult As String
         Dim LeggiTempoStr As String
 
@@ -427,12 +427,12 @@ Module Modulo1
 
         End If
         mystr = FormatValue(Valoreacq, -1)
-        Contatore2 = FreeFile()
+        nFileSalva = FreeFile()
         ' Every save is appended to prova.txt in the program folder as value, separator, time,
         ' even when no file name is set.
-        FileOpen(Contatore2, My.Application.Info.DirectoryPath & "\" & "prova.txt", OpenMode.Append, OpenAccess.Default, OpenShare.Default, -1)
-        PrintLine(Contatore2, mystr & Tabulatore & tempomis)
-        FileClose(Contatore2)
+        FileOpen(nFileSalva, My.Application.Info.DirectoryPath & "\" & "prova.txt", OpenMode.Append, OpenAccess.Default, OpenShare.Default, -1)
+        PrintLine(nFileSalva, mystr & Tabulatore & tempomis)
+        FileClose(nFileSalva)
         ' Str puts a leading space before a non-negative number, so the row number field starts
         ' with a blank.
         LeggiTempoStr = Str(Contatore)
@@ -450,12 +450,12 @@ Module Modulo1
         If Form2.Txt_NomeFile.Text = "" Then Exit Sub
 
         Dim myname As String = Form2.Txt_NomeFile.Text & ".txt"
-        Contatore2 = FreeFile()
+        nFileSalva = FreeFile()
         ' The data file row is number, value, time. Append keeps the header written by
         ' InitFileProva.
-        FileOpen(Contatore2, FolderData & "\" & myname, OpenMode.Append, OpenAccess.Default, OpenShare.Default, -1)
-        PrintLine(Contatore2, StringaResult)
-        FileClose(Contatore2)
+        FileOpen(nFileSalva, FolderData & "\" & myname, OpenMode.Append, OpenAccess.Default, OpenShare.Default, -1)
+        PrintLine(nFileSalva, StringaResult)
+        FileClose(nFileSalva)
 
 
     End Sub
@@ -1314,10 +1314,10 @@ open_fail:
 
     ''' <summary>
     ''' Decimali = -1 picks the decimals from the magnitude: 1234.5678 gives "1234.6", 12.3456 gives
-    ''' "12.346" and 0.5 gives "0.50000". The result always uses '.' as decimal mark, and sos is
+    ''' "12.346" and 0.5 gives "0.50000". The result always uses '.' as decimal mark, and value is
     ''' left unchanged.
     ''' </summary>
-    Function FormatValue(ByRef sos As Double, ByVal Decimali As Integer) As String
+    Function FormatValue(ByRef value As Double, ByVal Decimali As Integer) As String
 
         '********************************************************************************************
         ' Questa funzione formatta un valore da visualizzare                                       *
@@ -1328,15 +1328,15 @@ open_fail:
         If Decimali >= 0 Then
             tempDeci = Decimali
         Else
-            If Math.Abs(sos) >= 10000 Then
+            If Math.Abs(value) >= 10000 Then
                 tempDeci = 0
-            ElseIf Math.Abs(sos) >= 1000 Then
+            ElseIf Math.Abs(value) >= 1000 Then
                 tempDeci = 1
-            ElseIf Math.Abs(sos) >= 100 Then
+            ElseIf Math.Abs(value) >= 100 Then
                 tempDeci = 2
-            ElseIf Math.Abs(sos) >= 10 Then
+            ElseIf Math.Abs(value) >= 10 Then
                 tempDeci = 3
-            ElseIf Math.Abs(sos) >= 1 Then
+            ElseIf Math.Abs(value) >= 1 Then
                 tempDeci = 4
             Else
                 tempDeci = 5
@@ -1345,19 +1345,19 @@ open_fail:
 
         Select Case tempDeci
             Case 0
-                DummyStr = sos.ToString("#######0")
+                DummyStr = value.ToString("#######0")
             Case 1
-                DummyStr = sos.ToString("#####0.0")
+                DummyStr = value.ToString("#####0.0")
             Case 2
-                DummyStr = sos.ToString("####0.00")
+                DummyStr = value.ToString("####0.00")
             Case 3
-                DummyStr = sos.ToString("###0.000")
+                DummyStr = value.ToString("###0.000")
             Case 4
-                DummyStr = sos.ToString("##0.0000")
+                DummyStr = value.ToString("##0.0000")
             Case 5
-                DummyStr = sos.ToString("#0.00000")
+                DummyStr = value.ToString("#0.00000")
             Case Else
-                DummyStr = sos.ToString("#######0")
+                DummyStr = value.ToString("#######0")
 
         End Select
         ' ToString follows the current culture, so a comma decimal mark is turned into a point
