@@ -504,19 +504,19 @@ Friend Class Form2
 
 			
 			' ho ricevuto Readlength bytes
-			Valore = MsComm1.BytesToRead
+			BytesLetti = MsComm1.BytesToRead
 			' Discarding everything keeps RxBufferIntPtr at 9000 or less. The scan below also
 			' reads index RxBufferIntPtr, so RxBufferInt needs at least 9001 elements.
-			If RxBufferIntPtr + Valore > 9000 Then
+			If RxBufferIntPtr + BytesLetti > 9000 Then
 				' il buffer di ricezione  è protende, probabilmente è andato fuori fase
 				MsComm1.DiscardInBuffer()
 				RxBufferIntPtr = 0
 			Else
 				' Lettura Buffer seriale
-				MsComm1.Read(MyBuffInt, 0, Valore)
+				MsComm1.Read(MyBuffInt, 0, BytesLetti)
 				
 				' Copia Buffer Seriale nel Buffer Band
-				For index = 0 To Valore - 1
+				For index = 0 To BytesLetti - 1
 					RxBufferInt(RxBufferIntPtr) = MyBuffInt(index)
 					RxBufferIntPtr = RxBufferIntPtr + 1
 				Next
@@ -767,24 +767,24 @@ Friend Class Form2
 						'richiesta dal programma ciclo di lettura risposta
 						If MsComm1.BytesToRead > Lunghezza Then
 							' ho ricevuto Readlength bytes
-							Valore = MsComm1.BytesToRead
+							BytesLetti = MsComm1.BytesToRead
 							' Lettura Buffer Band
 							' la lettura binaria è usata per DTR,BTR,DFIF,DTRB e BTRB
 							If Strumento <> "BTR" And Strumento <> "DTR" And Strumento <> "DFIF" And Strumento <> "DTRB" And Strumento <> "BTRB" Then
 								' Each P or p, and the character after it, become spaces. BufferRx
 								' keeps growing across ticks until a parser clears it.
-								MsComm1.Read(MyBuff, 0, Valore)
-								For Index = 0 To Valore - 1
+								MsComm1.Read(MyBuff, 0, BytesLetti)
+								For Index = 0 To BytesLetti - 1
 									If MyBuff(Index) = "P" Or MyBuff(Index) = "p" Then
 										MyBuff(Index) = " "
-										If Index < Valore - 1 Then
+										If Index < BytesLetti - 1 Then
 											MyBuff(Index + 1) = " "
 										End If
 									End If
 									BufferRx = BufferRx + MyBuff(Index)
 								Next
 							Else
-								MsComm1.Read(MyBuffInt, 0, Valore)
+								MsComm1.Read(MyBuffInt, 0, BytesLetti)
 							End If
 							
 							If Strumento = "BTR" Or Strumento = "DTR" Or Strumento = "DFIF" Or Strumento = "DTRB" Or Strumento = "BTRB" Then
@@ -807,7 +807,7 @@ Friend Class Form2
 								End If
 								EndStr = InStr(StartStr, BufferRx, vbCr, CompareMethod.Text)
 								
-								If (EndStr - StartStr > 15) And (Valore > 8) Then
+								If (EndStr - StartStr > 15) And (BytesLetti > 8) Then
 									' indica mancata risposta degli uni/dieci ecc
 									RicevutaRisposta()
 								End If
@@ -886,10 +886,10 @@ Friend Class Form2
 		Dim diecimila, mille, cent, deca, unita As Long
 		Dim valoreLetto As String
 		If Strumento = "BTR" Or Strumento = "DTR" Or Strumento = "DFIF" Or Strumento = "DTRB" Or Strumento = "BTRB" Then
-			For i = 0 To Valore - 1
+			For i = 0 To BytesLetti - 1
 				' The &HFF marker needs its five data bytes in this read, and only the first
 				' such packet is used.
-				If (MyBuffInt(i) = &HFF) And (i + 5 < Valore) Then
+				If (MyBuffInt(i) = &HFF) And (i + 5 < BytesLetti) Then
 					
 					' segno del valore
 					segnoC = (MyBuffInt(i + 1) And &H8)

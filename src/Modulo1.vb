@@ -68,7 +68,7 @@ Module Modulo1
     Public Tabulatore As String
 
     'Variabili usate dal Data Logger
-    Public Valore As Integer
+    Public BytesLetti As Integer
 
     'Variabili usate per il Data plotting dei Dati 
     Public ManometroRF As String

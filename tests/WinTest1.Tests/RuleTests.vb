@@ -70,7 +70,7 @@ Public Class RuleTests
                         Modulo1.TorqueUnit = torqueUnit
                         Modulo1.MessaggioDaVisualizzare = ""
                         read.CopyTo(Modulo1.MyBuffInt, 0)
-                        Modulo1.Valore = read.Length
+                        Modulo1.BytesLetti = read.Length
                         Form.RicevutaRisposta()
                         Return Modulo1.MessaggioDaVisualizzare & " " & Form.Txt_UM1.Text
                     End Function)
