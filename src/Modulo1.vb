@@ -439,7 +439,7 @@ Module Modulo1
         StringaResult = LeggiTempoStr & Tabulatore & mystr & Tabulatore & tempomis
 
         Call CheckFS(time1, Valoreacq)
-        Form2.AxNTGraph1.PlotXY((GetTickCount - TimeSave) / 1000, Valoreacq, 1)
+        Form2.AxNTGraph1.PlotXY(time1, Valoreacq, 1)
 #End Region
 
         ' Contatore is incremented after the row is built, so the first row is numbered 0.
